@@ -142,8 +142,7 @@ Public Class PharmacyStore_PurchaseClaim
                         txtDescription.Value = ""
                     End If
 
-                    cmbType.DataValueField = dtPurchaseClaim.Rows(0).Item("PCC_CACR")
-                    cmbType.DataBind()
+                    cmbType.Value = dtPurchaseClaim.Rows(0).Item("PCC_CACR")
 
                     txtTotal.Value = dtPurchaseClaim.Rows(0).Item("PCN_AMOUNT")
                     txtDocNo.Value = dtPurchaseClaim.Rows(0).Item("PC_NO")
