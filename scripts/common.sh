@@ -36,7 +36,7 @@ start_site() {
     echo $! > "$RUN/mono.pid"
     nginx -c "$RUN/nginx.conf" -p "$RUN"
     for i in $(seq 60); do
-        curl -s -o /dev/null "$SITE_URL/Stubs/SignIn.aspx" && return 0
+        [ "$(curl -s -o /dev/null -w '%{http_code}' "$SITE_URL/Stubs/SignIn.aspx")" = 200 ] && return 0
         sleep 1
     done
     echo "the site did not answer; see $RUN/mono.log" >&2
