@@ -616,7 +616,7 @@ Public Class PharmacyStore_PurchaseClaim
                             .PurchaseType = CType(objRepeater.Items(rw).FindControl("hiditemunit"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             .MrpType = CType(objRepeater.Items(rw).FindControl("hiditemmrptype"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             .Mrp = Val(CType(objRepeater.Items(rw).FindControl("hiditemmrprate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
-                            .PurchaseRate = Val(CType(objRepeater.Items(rw).FindControl("hiditemmrprate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
+                            .PurchaseRate = Val(CType(objRepeater.Items(rw).FindControl("hiditemprate"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                             .Strip = Val(CType(objRepeater.Items(rw).FindControl("hiditemitnstrip"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                             .Pack = Val(CType(objRepeater.Items(rw).FindControl("hiditemitnbox"), System.Web.UI.HtmlControls.HtmlInputHidden).Value)
                             .TaxCode = CType(objRepeater.Items(rw).FindControl("hiditemtxcode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
