@@ -36,7 +36,8 @@ start_site() {
     echo $! > "$RUN/mono.pid"
     nginx -c "$RUN/nginx.conf" -p "$RUN"
     for i in $(seq 60); do
-        [ "$(curl -s -o /dev/null -w '%{http_code}' "$SITE_URL/Stubs/SignIn.aspx")" = 200 ] && return 0
+        # ready when the page sends an unsigned browser to the sign-in (a 302 that reads no table)
+        [ "$(curl -s -o /dev/null -w '%{http_code}' "$SITE_URL/PharmacyStore/PurchaseClaim.aspx")" = 302 ] && return 0
         sleep 1
     done
     echo "the site did not answer; see $RUN/mono.log" >&2
@@ -44,8 +45,8 @@ start_site() {
 }
 
 stop_site() {
-    [ -f "$RUN/nginx.pid" ] && kill "$(cat "$RUN/nginx.pid")" 2>/dev/null
-    [ -f "$RUN/mono.pid" ] && kill "$(cat "$RUN/mono.pid")" 2>/dev/null
+    [ -f "$RUN/nginx.pid" ] && kill "$(cat "$RUN/nginx.pid")" 2>/dev/null || true
+    [ -f "$RUN/mono.pid" ] && kill "$(cat "$RUN/mono.pid")" 2>/dev/null || true
     rm -f "$RUN/nginx.pid" "$RUN/mono.pid"
     return 0
 }
