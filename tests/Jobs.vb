@@ -81,6 +81,7 @@ Public Class Jobs
         Assert.Contains("Paracetamol " & s.Item, b.Html)
         Assert.Contains("Amoxicillin " & s.Item2, b.Html)
         Assert.Equal(total, Val(b("txtTotal")))
+        Assert.Equal({10.5D, 20D}, Store.Rows("SELECT d.pdn_prate FROM purclaimdet d JOIN purclaimast m USING (pcc_slno) WHERE m.st_code = @p0 ORDER BY pdn_lineno", s.Code).Rows.Cast(Of Data.DataRow).Select(Function(r) CDec(r(0))))
     End Sub
 
     <Fact>
