@@ -246,7 +246,7 @@ Public Class PharmacyStore_PurchaseClaim
                         _GenFun.RunScript(Me, "setPageHeight();", True)
                         CType(ctrl.FindControl("txtFooterQty"), System.Web.UI.HtmlControls.HtmlInputText).Focus()
                         Exit Sub
-                    ElseIf (CInt(CType(ctrl.FindControl("txtFooterQty"), System.Web.UI.HtmlControls.HtmlInputText).Value.Trim()) = 0) Then
+                    ElseIf (CDbl(CType(ctrl.FindControl("txtFooterQty"), System.Web.UI.HtmlControls.HtmlInputText).Value.Trim()) = 0) Then
                         _GenFun.RunScript(Me, "ShowError('Warning','Quantity Must be greater than 0');", False)
                         _GenFun.RunScript(Me, "setPageHeight();", True)
                         CType(ctrl.FindControl("txtFooterQty"), System.Web.UI.HtmlControls.HtmlInputText).Focus()

@@ -31,6 +31,11 @@ Public Class Jobs
         Assert.Equal({"B1"}, b.Values("hiditembatchno"))
         Assert.Equal({"2"}, b.Values("hiditemqty"))
         Assert.Equal("", b("hidFooterItemCode"))
+        ' a quantity below one, where the store takes decimal quantities
+        Store.Rows("UPDATE storeparam SET psn_grnqtydecimal = 2 WHERE st_code = @p0", s.Code)
+        s.Pick(b, 3, "0.5")
+        b.Click("imgAdd")
+        Assert.Equal({"2", "0.5"}, b.Values("hiditemqty"))
     End Sub
 
     <Fact>
