@@ -471,7 +471,7 @@ Public Class PharmacyStore_PurchaseClaim
                             drDetails("TX_CODE") = CType(objRepeater.Items(rw).FindControl("hiditemtxcode"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             drDetails("ITN_QOH") = CType(objRepeater.Items(rw).FindControl("hiditemPQoh"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
                             drDetails("SAVED") = CType(objRepeater.Items(rw).FindControl("hidSaved"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
-                            If e.CommandArgument = CType(objRepeater.Items(rw).FindControl("hidItemSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value Or CType(CType(objRepeater.Items(rw).FindControl("hidSaved"), System.Web.UI.HtmlControls.HtmlInputHidden).Value, Double) = 1 Then
+                            If e.CommandArgument = CType(objRepeater.Items(rw).FindControl("hidItemSlno"), System.Web.UI.HtmlControls.HtmlInputHidden).Value And CType(CType(objRepeater.Items(rw).FindControl("hidSaved"), System.Web.UI.HtmlControls.HtmlInputHidden).Value, Double) = 1 Then
                                 drDetails("REMOVED") = 1
                             Else
                                 drDetails("REMOVED") = CType(objRepeater.Items(rw).FindControl("hidRemoved"), System.Web.UI.HtmlControls.HtmlInputHidden).Value
@@ -702,6 +702,7 @@ Public Class PharmacyStore_PurchaseClaim
         Catch ex As Exception
             Dim _GenFun As New GenFunction
             _GenFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            Throw
         End Try
     End Function
 
@@ -721,7 +722,7 @@ Public Class PharmacyStore_PurchaseClaim
 
     Protected Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         hdnChanged.Value = ""
-        _GenFun.RunScript(Me, "window.parent.$('#CallingPageDiv').delay(3000).dialog('destroy');$('#hdnChanged.Value').val('0');", True)
+        _GenFun.RunScript(Me, "window.parent.$('#CallingPageDiv').delay(3000).dialog('destroy');$('#hdnChanged').val('0');", True)
     End Sub
 
     Protected Sub btnOkCancel_Click(sender As Object, e As EventArgs) Handles btnOkCancel.Click
