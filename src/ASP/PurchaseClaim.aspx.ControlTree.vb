@@ -10,7 +10,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
     Private Sub __BuildControlTree(ByVal __ctrl As pharmacystore_purchaseclaim_aspx)
         Me.InitializeCulture()
 
-        Dim __parser As Global.System.Web.UI.IParserAccessor = CType(__ctrl,Global.System.Web.UI.IParserAccessor)
+        Dim __parser As Global.System.Web.UI.IParserAccessor = __ctrl
 
         __parser.AddParsedSubObject(New Global.System.Web.UI.LiteralControl(vbCrLf &vbCrLf &"<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" &vbCrLf &"<html xmlns="""&"http://www.w3.org/1999/xhtml"&""">" &vbCrLf))
 

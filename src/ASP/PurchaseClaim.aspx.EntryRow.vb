@@ -181,7 +181,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
         Dim __parser As System.Web.UI.IParserAccessor
 
-        __parser = CType(__ctrl, System.Web.UI.IParserAccessor)
+        __parser = __ctrl
 
         __parser.AddParsedSubObject(Me.__BuildControl__control16)
         __parser.AddParsedSubObject(Me.__BuildControl__control17)

@@ -9,200 +9,164 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control90() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterdocno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control91() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterdocdt"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control92() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooteritcslno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control93() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterprate"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control94() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterpcnstval"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control95() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterpurtype"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control96() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfootermrptype"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control97() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfootermrprate"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control98() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooteritnstrip"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control99() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooteritnbox"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control100() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfootertxcode"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control101() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterorigmrp"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control102() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterbarcode"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control103() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterPQoh"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control104() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterstockable"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control105() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfooterbatchrqd"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control106() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfootsalper"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control107() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hidfootitemslno"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
@@ -332,15 +296,13 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlrptPurchaseClaim() As Repeater
-        Dim result As Repeater
         Dim ctrl As New Repeater()
         rptPurchaseClaim = ctrl
         ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control14))
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control15))
         ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control62))
         ctrl.ID = "rptPurchaseClaim"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <DebuggerNonUserCode()>
@@ -351,15 +313,13 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control110() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As New DataBoundLiteralControl(3, 2)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                    <tr bgcolor=""#f0efef"" class=""ItemClass"">" & vbCrLf & "                                        <td style=""width: 1%"">" & vbCrLf & "                                            ")
         ctrl.SetStaticString(1, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 20%;"">" & vbCrLf & "                                            ")
         ctrl.SetStaticString(2, vbCrLf & "                                            ")
         AddHandler ctrl.DataBinding, AddressOf __DataBind__control110
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBind__control110(ByVal sender As Object, ByVal e As EventArgs)
@@ -372,14 +332,12 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control111() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnItemSlno"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control111
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control111(ByVal sender As Object, ByVal e As EventArgs)
@@ -391,14 +349,12 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control112() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnItemCode"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control112
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control112(ByVal sender As Object, ByVal e As EventArgs)
@@ -410,14 +366,12 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control113() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnItemDocNo"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control113
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control113(ByVal sender As Object, ByVal e As EventArgs)
@@ -429,14 +383,12 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control114() As HtmlInputHidden
-        Dim result As HtmlInputHidden
         Dim ctrl As New HtmlInputHidden()
         ctrl.TemplateControl = Me
         DirectCast(ctrl, IAttributeAccessor).SetAttribute("type", "hidden")
         ctrl.ID = "hdnItemDocType"
         AddHandler ctrl.DataBinding, AddressOf __DataBinding__control114
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBinding__control114(ByVal sender As Object, ByVal e As EventArgs)
@@ -448,7 +400,6 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control115() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As New DataBoundLiteralControl(10, 9)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 10%;"">" & vbCrLf & "                                            ")
@@ -462,8 +413,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         ctrl.SetStaticString(8, vbCrLf & "                                           " & vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 5%;"">" & vbCrLf & "                                            ")
         ctrl.SetStaticString(9, vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
         AddHandler ctrl.DataBinding, AddressOf __DataBind__control115
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
 End Class

@@ -38,7 +38,6 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControl__control121() As ImageButton
-            Dim result As ImageButton
             Dim button As New ImageButton()
             ' With TemplateControl set to the page, the skin and the relative ImageUrl resolve
             ' against this page's folder. Moving the page changes where "../Img/view.png" points.
@@ -53,8 +52,7 @@ Namespace ASP
             ' Visibility and the command argument depend on the row, so they are set when each row
             ' binds, not when the button is built.
             AddHandler button.DataBinding, AddressOf Me.__DataBinding__control121
-            result = button
-            Return result
+            Return button
         End Function
 
         Public Sub __DataBinding__control121(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -63,7 +61,7 @@ Namespace ASP
             item = CType(button.BindingContainer, RepeaterItem)
             ' The View button is shown only when PCC_CANCEL is exactly "N". A row whose flag is
             ' neither "Y" nor "N" shows no Cancelled label and no View button.
-            button.Visible = CBool(If(item.DataItem("PCC_CANCEL") = "N", "True", "False"))
+            button.Visible = item.DataItem("PCC_CANCEL") = "N"
             ' The Edit command carries this row's PCC_SLNO, not the row index. Whatever handles
             ' the repeater command reads the serial from CommandArgument.
             button.CommandArgument = System.Convert.ToString(item.DataItem("PCC_SLNO"), System.Globalization.CultureInfo.CurrentCulture)
@@ -92,7 +90,6 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlRptView() As Repeater
-            Dim result As Repeater
             Dim repeater As New Repeater()
             ' The page field is assigned as soon as the control exists, so page code can reach
             ' RptView by name.
@@ -102,25 +99,21 @@ Namespace ASP
             repeater.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control117))
             repeater.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control118))
             repeater.ID = "RptView"
-            result = repeater
-            Return result
+            Return repeater
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlhidpc_no() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim hidden As New HtmlInputHidden()
             hidpc_no = hidden
             ' The type attribute is written explicitly so the control renders as a hidden input.
             CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
             hidden.ID = "hidpc_no"
-            result = hidden
-            Return result
+            Return hidden
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlBtnCancel() As Button
-            Dim result As Button
             Dim button As New Button()
             BtnCancel = button
             button.ApplyStyleSheetSkin(Me)
@@ -129,13 +122,11 @@ Namespace ASP
             button.Text = " Close "
             button.ToolTip = "Close Window"
             CType(button, IAttributeAccessor).SetAttribute("Style", "min-width: 100px;height:30px")
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlDivViewBtons() As HtmlGenericControl
-            Dim result As HtmlGenericControl
             Dim div As New HtmlGenericControl("div")
             DivViewBtons = div
             div.ID = "DivViewBtons"
@@ -149,13 +140,11 @@ Namespace ASP
             cancelButton = __BuildControlBtnCancel()
             parser.AddParsedSubObject(cancelButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-            result = div
-            Return result
+            Return div
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlDivView() As HtmlGenericControl
-            Dim result As HtmlGenericControl
             Dim div As New HtmlGenericControl("div")
             DivView = div
             ' DivView is tied to this page as its template control, so the controls built inside
@@ -234,46 +223,38 @@ Namespace ASP
             viewButtonsDiv = __BuildControlDivViewBtons()
             parser.AddParsedSubObject(viewButtonsDiv)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            result = div
-            Return result
+            Return div
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlhdnChanged() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim hidden As New HtmlInputHidden()
             hdnChanged = hidden
             CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
             hidden.ID = "hdnChanged"
-            result = hidden
-            Return result
+            Return hidden
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlhidSuplierWiseParam() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim hidden As New HtmlInputHidden()
             hidSuplierWiseParam = hidden
             CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
             hidden.ID = "hidSuplierWiseParam"
-            result = hidden
-            Return result
+            Return hidden
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlhdnNetAmount() As HtmlInputHidden
-            Dim result As HtmlInputHidden
             Dim hidden As New HtmlInputHidden()
             hdnNetAmount = hidden
             CType(hidden, IAttributeAccessor).SetAttribute("type", "hidden")
             hidden.ID = "hdnNetAmount"
-            result = hidden
-            Return result
+            Return hidden
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtnClaimHistory() As Button
-            Dim result As Button
             Dim button As New Button()
             btnClaimHistory = button
             button.ApplyStyleSheetSkin(Me)
@@ -282,13 +263,11 @@ Namespace ASP
             button.Text = " Purchase Claim History "
             button.ToolTip = "Purchase Claim History"
             CType(button, IAttributeAccessor).SetAttribute("Style", "min-width: 100px;height:30px;float: left; margin-left: 10px;")
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtnAddNew() As Button
-            Dim result As Button
             Dim button As New Button()
             btnAddNew = button
             button.ApplyStyleSheetSkin(Me)
@@ -300,13 +279,11 @@ Namespace ASP
             ' The access key matches the "Alt+N" in the button text. Keep the two in step if
             ' either changes.
             button.AccessKey = "N"
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtSave() As Button
-            Dim result As Button
             Dim button As New Button()
             btSave = button
             button.ApplyStyleSheetSkin(Me)
@@ -315,13 +292,11 @@ Namespace ASP
             button.Text = " Save [Alt+S] "
             button.ToolTip = "Save"
             CType(button, IAttributeAccessor).SetAttribute("Style", "min-width: 100px;height:30px;")
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtnEntryCancel() As Button
-            Dim result As Button
             Dim button As New Button()
             btnEntryCancel = button
             button.ApplyStyleSheetSkin(Me)
@@ -332,13 +307,11 @@ Namespace ASP
             CType(button, IAttributeAccessor).SetAttribute("Style", "min-width: 100px;height:30px;")
             ' The access key matches the "Alt+L" in the button text.
             button.AccessKey = "L"
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtnPrint() As Button
-            Dim result As Button
             Dim button As New Button()
             btnPrint = button
             button.ApplyStyleSheetSkin(Me)
@@ -349,13 +322,11 @@ Namespace ASP
             CType(button, IAttributeAccessor).SetAttribute("Style", "min-width: 100px;height:30px;")
             ' The access key matches the "Alt+P" in the button text.
             button.AccessKey = "P"
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtnClose() As Button
-            Dim result As Button
             Dim button As New Button()
             btnClose = button
             button.ApplyStyleSheetSkin(Me)
@@ -366,13 +337,11 @@ Namespace ASP
             CType(button, IAttributeAccessor).SetAttribute("Style", "min-width: 100px;height:30px;")
             ' The access key matches the "Alt+O" in the button text.
             button.AccessKey = "O"
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControldivFooterTools() As HtmlGenericControl
-            Dim result As HtmlGenericControl
             Dim div As New HtmlGenericControl("div")
             divFooterTools = div
             div.TemplateControl = Me
@@ -412,8 +381,7 @@ Namespace ASP
             closeButton = __BuildControlbtnClose()
             parser.AddParsedSubObject(closeButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
-            result = div
-            Return result
+            Return div
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -443,20 +411,17 @@ Namespace ASP
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlUpdatePanel1() As UpdatePanel
-            Dim result As UpdatePanel
             Dim panel As New UpdatePanel()
             UpdatePanel1 = panel
             ' Everything built by __BuildControl__control11 lies inside UpdatePanel1, so partial
             ' postbacks refresh only that content.
             panel.ContentTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control11))
             panel.ID = "UpdatePanel1"
-            result = panel
-            Return result
+            Return panel
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControltxtCancelReason() As HtmlInputText
-            Dim result As HtmlInputText
             Dim textBox As New HtmlInputText()
             txtCancelReason = textBox
             CType(textBox, IAttributeAccessor).SetAttribute("type", "text")
@@ -468,13 +433,11 @@ Namespace ASP
             ' MaxLength only renders the maxlength attribute, which limits typing in the browser.
             ' The value posted back is not cut to 50 characters here.
             textBox.MaxLength = 50
-            result = textBox
-            Return result
+            Return textBox
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlbtnOkCancel() As Button
-            Dim result As Button
             Dim button As New Button()
             btnOkCancel = button
             button.ApplyStyleSheetSkin(Me)
@@ -483,13 +446,11 @@ Namespace ASP
             button.Text = "OK"
             button.ToolTip = "OK"
             CType(button, IAttributeAccessor).SetAttribute("Style", "margin-right: 5px; width: 47px; margin-top: 2px;")
-            result = button
-            Return result
+            Return button
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControldivCancelReason() As HtmlGenericControl
-            Dim result As HtmlGenericControl
             Dim div As New HtmlGenericControl("div")
             divCancelReason = div
             div.ID = "divCancelReason"
@@ -506,13 +467,11 @@ Namespace ASP
             okButton = __BuildControlbtnOkCancel()
             parser.AddParsedSubObject(okButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                </table>" & vbCrLf & "            "))
-            result = div
-            Return result
+            Return div
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlItemWiseSearch() As HtmlGenericControl
-            Dim result As HtmlGenericControl
             Dim frame As New HtmlGenericControl("iframe")
             ItemWiseSearch = frame
             frame.ID = "ItemWiseSearch"
@@ -521,13 +480,11 @@ Namespace ASP
             ' The iframe is rendered hidden and no src is set here, so it stays empty until
             ' something else gives it one.
             CType(frame, IAttributeAccessor).SetAttribute("style", "display: none;")
-            result = frame
-            Return result
+            Return frame
         End Function
 
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Function __BuildControlform1() As HtmlForm
-            Dim result As HtmlForm
             Dim form As New HtmlForm()
             form1 = form
             form.ID = "form1"
@@ -559,8 +516,7 @@ Namespace ASP
             itemSearchFrame = __BuildControlItemWiseSearch()
             parser.AddParsedSubObject(itemSearchFrame)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        </div>" & vbCrLf & "    "))
-            result = form
-            Return result
+            Return form
         End Function
     End Class
 End Namespace

@@ -52,7 +52,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         Dim firstLiteral As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control110()
         Dim hidden1, hidden2, hidden3, hidden4 As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim lastLiteral As System.Web.UI.DataBoundLiteralControl
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(firstLiteral)
         hidden1 = Me.__BuildControl__control111()
         parser.AddParsedSubObject(hidden1)
@@ -75,7 +75,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control116(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
@@ -111,7 +111,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "width: 100%;padding:3px; margin-top: -9px; overflow: auto;box-sizing: border-box;")
         Dim modeHidden, purSlnoHidden, editModeHidden As System.Web.UI.HtmlControls.HtmlInputHidden
         Dim claimRepeater, claimRepeaterN As System.Web.UI.WebControls.Repeater
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            "))
         modeHidden = Me.__BuildControlhdnMode()
         parser.AddParsedSubObject(modeHidden)
@@ -145,7 +145,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         ctrl.ID = "SummaryDiv"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "SummaryDivStyle")
         Dim indentDataDiv, functionKeysDiv, medIssueListDiv As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                         "))
         indentDataDiv = Me.__BuildControlIndentDataDiv()
         parser.AddParsedSubObject(indentDataDiv)
@@ -178,7 +178,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         ctrl.ID = "Span1"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; font-weight:bold;")
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl("From Date"))
         Return ctrl
     End Function
@@ -203,7 +203,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         ctrl.ID = "Span2"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; font-weight:bold;")
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl("To Date"))
         Return ctrl
     End Function
@@ -227,7 +227,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         ctrl.ID = "Span3"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; font-weight:bold;")
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl("Doc#"))
         Return ctrl
     End Function
@@ -249,7 +249,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
         ctrl.ID = "Span4"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("class", "")
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "cursor: default; font-weight:bold;")
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl("Supplier"))
         Return ctrl
     End Function
@@ -314,7 +314,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control117(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(52254, 2005, True))
     End Sub
 
