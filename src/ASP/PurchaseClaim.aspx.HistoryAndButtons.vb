@@ -73,12 +73,9 @@ Namespace ASP
             Dim literal As DataBoundLiteralControl
             Dim viewButton As ImageButton
             Dim parser As IParserAccessor = ctrl
-            ' Controls render in the order they are added. This literal opens the row and its
-            ' cell, and the one added last closes them, so the hidden field, text and View button
-            ' all stay in that single cell.
+            ' Controls render in the order they are added. This literal opens the row and its first
+            ' cell, the row literal's fixed strings open the others, and the last literal closes the row.
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    <tr bgcolor=""#f0efef"" id=""lstrow"">" & vbCrLf & "                                        <td style=""width: 3%; text-align:right; "">" & vbCrLf & "                                            "))
-            ' The hidden field comes before the row text in the same cell, so it is posted with
-            ' the row while staying out of sight.
             hiddenField = __BuildControl__control119()
             parser.AddParsedSubObject(hiddenField)
             literal = __BuildControl__control120()
@@ -94,8 +91,7 @@ Namespace ASP
             ' The page field is assigned as soon as the control exists, so page code can reach
             ' RptView by name.
             RptView = repeater
-            ' Both templates are built again for each repeater item at bind time. The header comes
-            ' from __BuildControl__control117 and each data row from __BuildControl__control118.
+            ' The header comes from __BuildControl__control117, each data row from __BuildControl__control118.
             repeater.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control117))
             repeater.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control118))
             repeater.ID = "RptView"
@@ -454,8 +450,7 @@ Namespace ASP
             Dim div As New HtmlGenericControl("div")
             divCancelReason = div
             div.ID = "divCancelReason"
-            ' It is hidden with display:none rather than Visible False, so its markup is always
-            ' rendered and client script can show it.
+            ' It starts hidden with display:none, so its markup is rendered and client script can show it.
             CType(div, IAttributeAccessor).SetAttribute("style", "display: none;")
             Dim reasonBox As HtmlInputText
             Dim okButton As Button

@@ -45,9 +45,7 @@ Partial Class pharmacystore_purchaseclaim_aspx
         ' NullReferenceException.
         container = CType(ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
 
-        ' The row number is one-based. The first row (ItemIndex 0) carries "1" and the third
-        ' carries "3", so whatever reads the argument must subtract one before indexing the bound
-        ' rows. Header, footer and separator items have ItemIndex -1, which would give "0".
+        ' The row number is one-based, like the row's hidItemSlno, which ItemCommand matches it against.
         ctrl.CommandArgument = System.Convert.ToString((container.ItemIndex + 1), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
@@ -143,8 +141,6 @@ Partial Class pharmacystore_purchaseclaim_aspx
         Dim container As System.Web.UI.WebControls.RepeaterItem
         container = CType(ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
 
-        ' Numbers are formatted with the server's current culture: 12.5 renders as "12,5" under a
-        ' comma-decimal culture. Parsing the value back must use that same culture.
         ctrl.Value = System.Convert.ToString(container.DataItem("ITNBATCH_QTY"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
@@ -280,8 +276,6 @@ Partial Class pharmacystore_purchaseclaim_aspx
         Dim container As System.Web.UI.WebControls.RepeaterItem
         container = CType(ctrl.BindingContainer, System.Web.UI.WebControls.RepeaterItem)
 
-        ' The rate goes through the same culture formatting as the batch quantity, so a decimal
-        ' separator change on the server changes the posted text.
         ctrl.Value = System.Convert.ToString(container.DataItem("ITN_PRATE"), System.Globalization.CultureInfo.CurrentCulture)
     End Sub
 
@@ -293,8 +287,6 @@ Partial Class pharmacystore_purchaseclaim_aspx
         ctrl.TemplateControl = Me
 
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("type", "hidden")
-        ' Unlike its siblings, this ID has no "item" in it, so lookups must use exactly
-        ' "hidpcnstval".
         ctrl.ID = "hidpcnstval"
 
         AddHandler ctrl.DataBinding, New EventHandler(AddressOf Me.__DataBinding__control46)

@@ -110,9 +110,6 @@ Namespace ASP
         Public Sub __DataBinding__control24(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
             Dim Container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-            ' This holds the unformatted quantity as text in the current culture. Under a culture
-            ' with a comma decimal separator, 12.5 becomes "12,5", so parsing on post-back has to
-            ' use the same culture.
             target.Value = Convert.ToString(Container.DataItem("ITN_QTY"), CultureInfo.CurrentCulture)
         End Sub
 

@@ -275,8 +275,8 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
     End Function
 
     ''' <summary>
-    ''' type="button" means a click does not submit the form on its own. Any search must run from a
-    ''' client-side handler.
+    ''' type="button" means a click does not submit the form on its own. The control renders its own
+    ''' __doPostBack onclick, since the page handles its ServerClick.
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlbtnSearch() As System.Web.UI.HtmlControls.HtmlInputButton
@@ -293,7 +293,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
     End Function
 
     ''' <summary>
-    ''' Also type="button", so a click does not post back by itself.
+    ''' Also type="button", posted back by its own __doPostBack onclick.
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControlbtnClear() As System.Web.UI.HtmlControls.HtmlInputButton
@@ -343,8 +343,7 @@ Partial Public Class pharmacystore_purchaseclaim_aspx
 
     ''' <summary>
     ''' Row literal with 8 fixed strings and 7 bound values. It renders fixed 0, value 0, fixed 1,
-    ''' and so on, ending with fixed 7, so each value falls into the cell that the fixed string
-    ''' before it opens.
+    ''' and so on, ending with fixed 7. Fixed strings 1 to 7 each close a cell and open the next.
     ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Function __BuildControl__control120() As System.Web.UI.DataBoundLiteralControl
